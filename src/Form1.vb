@@ -28,11 +28,11 @@ Public Class Form1
         ' Index 0 is the first line of the list file. It only shows the overview picture and text,
         ' and copies nothing.
         If ComboBox1.SelectedIndex = 0 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\Call of Duty Black Ops 3.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/Call of Duty Black Ops 3.png")
             Label1.Text = "Choose Call of Duty Black Ops 3 weapons to be played in Call of Duty 4 game"
         End If
         If ComboBox1.SelectedIndex = 1 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\KN-44.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/KN-44.png")
             Label1.Text = "In game: AK47 (without attachments, silencer, red dot sight, acog)"
             Dim from_1 As String = "Weapons Update\KN-44\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -43,7 +43,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 2 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\MX Garand.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/MX Garand.png")
             Label1.Text = "In game: M14 (without attachments, silencer, red dot sight, acog)"
             Dim from_1 As String = "Weapons Update\MX Garand\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -51,7 +51,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 3 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\KRM-262.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/KRM-262.png")
             Label1.Text = "In game: W1200 (without attachment, red dot sight), M16A4 (grenade launcher)"
             Dim from_1 As String = "Weapons Update\KRM-262\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -59,7 +59,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 4 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\205 Brecci.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/205 Brecci.png")
             Label1.Text = "In game: M1014 without attachments"
             Dim from_1 As String = "Weapons Update\205 Brecci\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -67,7 +67,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 5 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\VMP.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/VMP.png")
             Label1.Text = "In game: Mini-Uzi (all attachments), M16A4 (grenade launcher)"
             Dim from_1 As String = "Weapons Update\VMP\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -75,7 +75,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 6 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\Vesper.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/Vesper.png")
             Label1.Text = "In game: Skorpion (all attachments), M16A4 (grenade launcher)"
             Dim from_1 As String = "Weapons Update\Vesper\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -83,7 +83,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 7 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\Weevil.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/Weevil.png")
             Label1.Text = "In game: P90 (all attachments)"
             Dim from_1 As String = "Weapons Update\Weevil\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -91,7 +91,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 8 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\Pharo.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/Pharo.png")
             Label1.Text = "In game: Mini-Uzi (all attachments), M16A4 (grenade launcher)"
             Dim from_1 As String = "Weapons Update\Pharo\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -99,7 +99,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 9 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\Haymaker 12.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/Haymaker 12.png")
             Label1.Text = "In game: W1200 without attachments"
             Dim from_1 As String = "Weapons Update\Haymaker 12\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -107,7 +107,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 10 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\ICR-1.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/ICR-1.png")
             Label1.Text = "In game: M4 Carbine (without attachments, silencer, red dot sight, acog)"
             Dim from_1 As String = "Weapons Update\ICR-1\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -115,7 +115,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox1.SelectedIndex = 11 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile("Images\XR 2.png")
+            PictureBox1.Image = System.Drawing.Image.FromFile("Images/XR 2.png")
             Label1.Text = "In game: M16A4 (without attachments, silencer, red dot sight, acog)"
             Dim from_1 As String = "Weapons Update\XR 2\zz_weapons.iwd"
             Dim to_1 As String = "zz_weapons.iwd"
@@ -143,11 +143,11 @@ Public Class Form1
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
         On Error Resume Next
         If ComboBox2.SelectedIndex = 0 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\Call of Duty Black Ops 3.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/Call of Duty Black Ops 3.png")
             Label2.Text = "Choose Call of Duty Black Ops 3 guns and snipers to be played in Call of Duty 4 game"
         End If
         If ComboBox2.SelectedIndex = 1 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\L-CAR 9.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/L-CAR 9.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
             Dim from_1 As String = "Guns Update\L-CAR 9\zz_weapons.iwd"
             ' This list writes zzz_weapons.iwd rather than zz_weapons.iwd, so a pick here never
@@ -157,7 +157,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox2.SelectedIndex = 2 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\MR6.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/MR6.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
             Dim from_1 As String = "Guns Update\MR6\zz_weapons.iwd"
             Dim to_1 As String = "zzz_weapons.iwd"
@@ -165,7 +165,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox2.SelectedIndex = 3 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\RK5.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/RK5.png")
             Label2.Text = "In game: Desert Eagle without attachement, Desert Eagle (gold)"
             Dim from_1 As String = "Guns Update\RK5\zz_weapons.iwd"
             Dim to_1 As String = "zzz_weapons.iwd"
@@ -173,7 +173,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox2.SelectedIndex = 4 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\Drakon.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/Drakon.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
             ' Indexes 4 and 5 take their packs from the Snipers Update folder, while 1 to 3 use
             ' Guns Update.
@@ -183,7 +183,7 @@ Public Class Form1
             System.IO.File.Copy(from_1, to_1)
         End If
         If ComboBox2.SelectedIndex = 5 Then
-            PictureBox2.Image = System.Drawing.Image.FromFile("Images\Locus.png")
+            PictureBox2.Image = System.Drawing.Image.FromFile("Images/Locus.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
             Dim from_1 As String = "Snipers Update\Locus\zz_weapons.iwd"
             Dim to_1 As String = "zzz_weapons.iwd"

@@ -22,9 +22,10 @@ Public Class Form1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' Any error jumps to the next statement. A missing image or pack file therefore shows no
-        ' message, and the remaining steps still run.
+        ' Any error jumps to the next statement, so the remaining steps still run; at the end the
+        ' label shows the last error, such as a missing image or pack file.
         On Error Resume Next
+        Dim oldImage As System.Drawing.Image = PictureBox1.Image
         ' Index 0 is the first line of the list file. It only shows the overview picture and text,
         ' and copies nothing.
         If ComboBox1.SelectedIndex = 0 Then
@@ -122,6 +123,8 @@ Public Class Form1
             System.IO.File.Delete(to_1)
             System.IO.File.Copy(from_1, to_1)
         End If
+        If PictureBox1.Image IsNot oldImage Then oldImage?.Dispose()
+        If Err.Number <> 0 Then Label1.Text = Err.Description
 
     End Sub
 
@@ -142,6 +145,7 @@ Public Class Form1
     ''' </summary>
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
         On Error Resume Next
+        Dim oldImage As System.Drawing.Image = PictureBox2.Image
         If ComboBox2.SelectedIndex = 0 Then
             PictureBox2.Image = System.Drawing.Image.FromFile("Images/Call of Duty Black Ops 3.png")
             Label2.Text = "Choose Call of Duty Black Ops 3 guns and snipers to be played in Call of Duty 4 game"
@@ -190,6 +194,8 @@ Public Class Form1
             System.IO.File.Delete(to_1)
             System.IO.File.Copy(from_1, to_1)
         End If
+        If PictureBox2.Image IsNot oldImage Then oldImage?.Dispose()
+        If Err.Number <> 0 Then Label2.Text = Err.Description
 
     End Sub
 End Class

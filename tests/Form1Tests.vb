@@ -62,9 +62,9 @@ Public Class Form1Tests
         Assert.Equal("Weapons Update/KN-44/zz_weapons.iwd", File.ReadAllText("zz_weapons.iwd"))
         list.SelectedIndex = 2
         Assert.Equal("Weapons Update/MX Garand/zz_weapons.iwd", File.ReadAllText("zz_weapons.iwd"))
-        ' KRM-262's pack is missing: the old pack is deleted and nothing takes its place.
+        ' KRM-262's pack is missing: the old pack is deleted, nothing takes its place, and the label says so.
         list.SelectedIndex = 3
-        Assert.Equal("In game: W1200 (without attachment, red dot sight), M16A4 (grenade launcher)", form.Controls("Label1").Text)
+        Assert.Contains("KRM-262", form.Controls("Label1").Text)
         Assert.False(File.Exists("zz_weapons.iwd"))
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The program's jobs, each through Form1 as the program shows it, in a temporary working folder
+''' What the program does, each through Form1 as the program shows it, in a temporary working folder
 ''' that holds the shipped list files and pictures. One class, so that no two tests run at once
 ''' in the process-wide working folder.
 ''' </summary>

@@ -9,9 +9,7 @@ Public Class Form1Tests
     ''' The child process of the button's test: shows Form1 and clicks Button1, which ends it.
     ''' </summary>
     Public Shared Sub Main()
-        Dim form As New Form1
-        form.Show()
-        CType(form.Controls("Button1"), Button).PerformClick()
+        CType(ShowForm().Controls("Button1"), Button).PerformClick()
     End Sub
 
     Private Shared Sub NewRunFolder()
